@@ -400,8 +400,8 @@ Public Class Main
         My.Settings.EditConfig = 1
         My.Settings.Save()
 
-        Dim writer As New System.IO.StreamWriter("PCnumbers.txt")
-        Dim writerMain As New System.IO.StreamWriter("PCnumbersmain.txt")
+        Dim writer As New System.IO.StreamWriter("PCNumbers.txt")
+        Dim writerMain As New System.IO.StreamWriter("PCNumbersMain.txt")
         writer.Write(My.Settings.PCNum & vbTab & My.Settings.CompanyNum & vbTab &
             My.Settings.LocaleNum & vbTab & My.Settings.AssetNum)
         writer.Close()
@@ -437,12 +437,12 @@ Public Class Main
 
         'Checks the Load directory for the Main PCNumbers
 
-        If File.Exists(applicationFile & "\PCNumbersmain.txt") = False Then
+        If File.Exists(applicationFile & "\PCNumbersMain.txt") = False Then
             Dim TempFileStream2 As New FileStream("PCNumbersMain.txt", FileMode.OpenOrCreate, FileAccess.Write)
             TempFileStream2.Close()
 
             'Writes data from the MY.settings to the streamer
-            Dim writerMain As New StreamWriter("PCnumbersmain.txt")
+            Dim writerMain As New StreamWriter("PCNumbersMain.txt")
             writerMain.Write(My.Settings.PCNum & vbTab & My.Settings.CompanyNum & vbTab &
             My.Settings.LocaleNum & vbTab & My.Settings.AssetNum)
             writerMain.Close()
@@ -451,9 +451,9 @@ Public Class Main
 
         'Takes data from specific files
 
-        If File.Exists(applicationFile & "\PCNumbersmain.txt") = True Then
+        If File.Exists(applicationFile & "\PCNumbersMain.txt") = True Then
             'Opens a reader on the main PC numbers file
-            Dim reader As New StreamReader(applicationFile & "\PCNumbersmain.txt")
+            Dim reader As New StreamReader(applicationFile & "\PCNumbersMain.txt")
             Dim readerstring As String = reader.ReadLine()
 
             'Splits files at the TAB between system variables so we can get each variable into the text boxes as separate entities.

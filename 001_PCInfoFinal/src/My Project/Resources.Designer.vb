@@ -1,0 +1,27 @@
+Namespace My.Resources
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    Friend Module Resources
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    resourceMan = New Global.System.Resources.ResourceManager("PCInfoFinal.Resources", GetType(Resources).Assembly)
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        Friend ReadOnly Property toplogo() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("toplogo"), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Doge() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Doge"), System.Drawing.Bitmap)
+            End Get
+        End Property
+    End Module
+End Namespace
