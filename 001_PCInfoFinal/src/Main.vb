@@ -78,7 +78,7 @@ Public Class Main
     Public Function CpuInfo() As String
         Dim cpuText As String
 
-        Dim ProcessorName As String = My.Computer.Registry.GetValue("HKey_Local_Machine\Hardware\Description\System\CentralProcessor\0", "ProcessorNameString", vbNullString)
+        Dim ProcessorName As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Hardware\Description\System\CentralProcessor\0", "ProcessorNameString", vbNullString)
 
         Dim ProcessorSpeed As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\HARDWARE\DESCRIPTION\SYSTEM\CentralProcessor\0", "~MHz", vbNullString)
         Dim ProcessorDesc As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\HARDWARE\DESCRIPTION\System\CentralProcessor\0", "Identifier", vbNullString)

@@ -154,7 +154,7 @@ Public Class PCInfoTB
         Dim cpu_info As String
         ' Only processor 0 is read. A missing value comes back as Nothing and prints as empty
         ' text.
-        Dim PROCESSOR_IDENTIFIER As String = My.Computer.Registry.GetValue("HKey_Local_Machine\Hardware\Description\System\CentralProcessor\0", "ProcessorNameString", Nothing)
+        Dim PROCESSOR_IDENTIFIER As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Hardware\Description\System\CentralProcessor\0", "ProcessorNameString", Nothing)
         Dim speed As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\HARDWARE\DESCRIPTION\SYSTEM\CentralProcessor\0", "~MHz", Nothing)
         Dim description As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\HARDWARE\DESCRIPTION\System\CentralProcessor\0", "Identifier", Nothing)
         Dim CData As String = Environment.ProcessorCount
