@@ -6,7 +6,8 @@ export ALRIRO_STATE=${ALRIRO_STATE:-/tmp/alriro-stubs}
 mkdir -p "$ALRIRO_STATE/downloads"
 [ -f "$ALRIRO_STATE/downloads/PCInfoVersion.html" ] || printf 1.0.0.0 > "$ALRIRO_STATE/downloads/PCInfoVersion.html"
 [ -d "$ALRIRO_STATE/registry" ] || cp -r "$STUBS/registry" "$ALRIRO_STATE/registry"
-export MONO_REGISTRY_PATH=$ALRIRO_STATE/registry MONO_IOMAP=all PATH=$STUBS/bin:$PATH
+mkdir -p "$ALRIRO_STATE/open/http:" && ln -sfn "$STUBS/bin/xdg-open" "$ALRIRO_STATE/open/http:/www.alriro.example"
+export MONO_REGISTRY_PATH=$ALRIRO_STATE/registry MONO_IOMAP=all PATH=$STUBS/bin:$ALRIRO_STATE/open:$PATH
 
 # The code takes the host's second address: give the outward interface one when it has a single one.
 dev=$(ip -4 route show default | awk '{print $5; exit}')

@@ -100,8 +100,29 @@ Public Class Driver
         If f IsNot Nothing Then f.Invoke(Sub() Application.Exit())
     End Sub
 
-    Public Function Setting(name As String) As Object
-        Dim settingsType = Assembly.GetEntryAssembly().GetTypes().First(Function(t) t.Name = "MySettings")
-        Return CType(settingsType.GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)(name)
+    ' The tool tip that a part of the form has been given: the ToolTip is found among its MouseEnter handlers.
+    Public Function ToolTipOf(form As String, path As String) As String
+        Dim f = Find(form)
+        Return CStr(f.Invoke(Function()
+                                 Dim part = CType(Member(f, path), Control)
+                                 Dim key = GetType(Control).GetField("MouseEnterEvent", Any).GetValue(Nothing)
+                                 Dim handlers = CType(Member(part, "Events"), ComponentModel.EventHandlerList)(key)
+                                 Dim tip = handlers.GetInvocationList().Select(Function(h) TryCast(h.Target, ToolTip)).Last(Function(t) t IsNot Nothing)
+                                 Return tip.ToolTipTitle & ": " & tip.GetToolTip(part)
+                             End Function))
     End Function
+
+    Private Shared Function Settings() As Configuration.ApplicationSettingsBase
+        Dim settingsType = Assembly.GetEntryAssembly().GetTypes().First(Function(t) t.Name = "MySettings")
+        Return CType(settingsType.GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+    End Function
+
+    Public Function Setting(name As String) As Object
+        Return Settings()(name)
+    End Function
+
+    Public Sub SetSetting(name As String, value As Object)
+        Settings()(name) = value
+        Settings().Save()
+    End Sub
 End Class
