@@ -117,8 +117,14 @@ Public Class Driver
         Return CType(settingsType.GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
     End Function
 
+    ' A setting as saved: read back from the settings file.
     Public Function Setting(name As String) As Object
+        Settings().Reload()
         Return Settings()(name)
+    End Function
+
+    Public Function RegistryValue(key As String, name As String) As Object
+        Return Microsoft.Win32.Registry.GetValue(key, name, Nothing)
     End Function
 
     Public Sub SetSetting(name As String, value As Object)

@@ -49,6 +49,11 @@ Public Class Advanced
         End If
     End Sub
 
+    Private Sub QRCodeButton_Click(sender As Object, e As EventArgs) Handles QRCodeButton.Click
+        Dim QRWindow As New QRForm
+        QRWindow.Show()
+    End Sub
+
     Private Sub TaskMgrButton_Click(sender As Object, e As EventArgs) Handles TaskMgrButton.Click
         System.Diagnostics.Process.Start("taskmgr.exe")
     End Sub
@@ -90,7 +95,8 @@ Public Class Advanced
     Dim appPath As String = My.Application.Info.DirectoryPath
     <System.Security.Permissions.PrincipalPermissionAttribute(System.Security.Permissions.SecurityAction.Demand, Role:="Administrators")>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-
+        Dim rk As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+        rk.SetValue("PC Info", appPath & "\PCInfoTaskBar.exe")
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
