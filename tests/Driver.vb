@@ -24,6 +24,10 @@ Public Class Driver
         Return Wait(Function(f) f.Name = form AndAlso CBool(Member(f, "shown_raised")))
     End Function
 
+    Public Function IsOpen(form As String) As Boolean
+        Return Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Name = form)
+    End Function
+
     ' Follows a dotted path of members ("PCnumText.Text") from the form, private ones included.
     Private Shared Function Member(target As Object, path As String) As Object
         For Each name In path.Split({"."c}, StringSplitOptions.RemoveEmptyEntries)
@@ -73,9 +77,9 @@ Public Class Driver
         f.Invoke(Sub() Application.DoEvents())
     End Sub
 
-    ' Answers the message box with this caption by its button at the index; returns the message.
+    ' Answers the message box with this caption (any when Nothing) by its button at the index; returns the message.
     Public Function Answer(caption As String, Optional button As Integer = 0) As String
-        Dim box = Wait(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Text = caption)
+        Dim box = Wait(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso (caption Is Nothing OrElse f.Text = caption))
         Dim text = CStr(Member(box, "msgbox_text"))
         box.Invoke(Sub() CType(Member(box, "buttons"), Button())(button).PerformClick())
         Return text

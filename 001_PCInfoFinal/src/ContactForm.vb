@@ -14,7 +14,7 @@ Public Class ContactForm
         emailLabel.ForeColor = Color.White
         phoneLabel.ForeColor = Color.White
         problemLabel.ForeColor = Color.White
-        If nameBox.Text = "" Or emailBox.Text = "" Or phoneBox.Text = "" Or Problem.Text = "" Then
+        If nameBox.Text = "" Or emailBox.Text = "" Or phoneBox.MaskedTextProvider.AssignedEditPositionCount = 0 Or Problem.Text = "" Then
             MsgBox("One or more of the required fields is missing", MsgBoxStyle.Exclamation, "Missing Information")
             ' Separate If blocks, not ElseIf, so every missing field is marked red in one pass.
             If nameBox.Text = "" Then
@@ -25,7 +25,7 @@ Public Class ContactForm
                 emailLabel.ForeColor = Color.Red
             End If
 
-            If phoneBox.Text = "" Then
+            If phoneBox.MaskedTextProvider.AssignedEditPositionCount = 0 Then
                 phoneLabel.ForeColor = Color.Red
             End If
 
