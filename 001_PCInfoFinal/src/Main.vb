@@ -560,12 +560,12 @@ Public Class Main
             My.Computer.FileSystem.RenameFile(appPath.ToString + "\PCInfoTaskBar.exe",
                                               "PCInfoTaskBar.exe.old")
 
-            My.Computer.FileSystem.RenameFile(appPath.ToString + "\ALRIRO PC INfo.exe",
+            My.Computer.FileSystem.RenameFile(appPath.ToString + "\ALRIRO PC Info.exe",
                                   "ALRIRO PC Info.exe.old")
 
 
             My.Computer.Network.DownloadFile(Downtburi, appPath.ToString() +
-                 "\PCInfotaskbar.exe")
+                 "\PCInfoTaskBar.exe")
             My.Computer.Network.DownloadFile(Downuri, appPath.ToString() +
                  "\ALRIRO PC Info.exe", "", "", True, 500, True)
             'Result for upgrade
