@@ -21,7 +21,7 @@ Public Class Driver
     End Function
 
     Public Shared Function Find(form As String) As Form
-        Return Wait(Function(f) f.Name = form AndAlso CBool(Member(f, "shown_raised")))
+        Return Wait(Function(f) f.Name = form AndAlso f.IsHandleCreated AndAlso CBool(Member(f, "shown_raised")))
     End Function
 
     Public Function IsOpen(form As String) As Boolean

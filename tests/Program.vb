@@ -17,6 +17,7 @@ Public Class Program
         domain = AppDomain.CreateDomain(exe, Nothing, setup)
         runner = New Thread(Sub() domain.ExecuteAssembly(Path.Combine(Folder, exe)))
         runner.SetApartmentState(ApartmentState.STA)
+        runner.IsBackground = True
         runner.Start()
         Drive = CType(domain.CreateInstanceAndUnwrap(GetType(Driver).Assembly.FullName, GetType(Driver).FullName), Driver)
     End Sub
@@ -27,7 +28,8 @@ Public Class Program
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Mono may hang in removing the tray icon once the tray program's loop ends: that thread is left behind.
         If runner.IsAlive Then Drive.Quit()
-        Ended()
+        Ended(2)
     End Sub
 End Class

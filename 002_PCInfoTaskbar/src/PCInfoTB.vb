@@ -365,7 +365,7 @@ Public Class PCInfoTB
             My.Settings.LocalNum = strFromInputFile.Split(vbTab)(2)
             My.Settings.AssetNum = strFromInputFile.Split(vbTab)(3)
             My.Settings.Save()
-
+            reader.Close()
         End If
         Dim WebRequestSuccess As Boolean = False
         ' "0000" counts as an unset PC number, and nothing is posted until it is changed.
