@@ -23,7 +23,7 @@ fi
 
 if [ -z "${DISPLAY:-}" ]; then
     export DISPLAY=:77
-    [ -e /tmp/.X11-unix/X77 ] || { Xvfb :77 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 2; }
+    xdotool getdisplaygeometry >/dev/null 2>&1 || { Xvfb :77 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 2; }
 fi
 
 # start NAME COMMAND...: starts a stand-in unless its pid file names a live process.
