@@ -26,10 +26,10 @@ if [ -z "${DISPLAY:-}" ]; then
     xdotool getdisplaygeometry >/dev/null 2>&1 || { Xvfb :77 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 2; }
 fi
 
-# start NAME COMMAND...: starts a stand-in unless its pid file names a live process.
+# start NAME COMMAND...: starts a stand-in unless its pid file names a live process (a zombie is not).
 start() {
     local pid=$ALRIRO_STATE/$1.pid
-    [ -f "$pid" ] && kill -0 "$(cat "$pid")" 2>/dev/null && return
+    [ -f "$pid" ] && ps -o stat= -p "$(cat "$pid")" | grep -q '^[^Z]' && return
     shift; "$@" >>"$ALRIRO_STATE/stand-ins.log" 2>&1 & echo $! > "$pid"
 }
 start web python3 "$STUBS/webserver.py" 8765 "$ALRIRO_STATE"
