@@ -26,7 +26,6 @@ Public Class ContactTests
             Dim mail = Received("mail").Skip(before).Single()
             Assert.Contains("Name: Ann Lee" & vbNewLine & "Email: ann@example.com" & vbNewLine & "Phone: (555)555-0100 x" & vbNewLine & "Problem: Printer jams", mail)
             Assert.Contains("PC ID                = 8642", mail)
-            app.Drive.Idle("Main")
             Assert.False(app.Drive.IsOpen("ContactForm"))
         End Using
     End Sub

@@ -73,8 +73,26 @@ Public Class Driver
 
     ' Waits until the form's thread has finished what it was doing (and answered boxes are gone).
     Public Sub Idle(form As String)
-        Dim f = Find(form)
-        f.Invoke(Sub() Application.DoEvents())
+        Find(form).Invoke(New MethodInvoker(AddressOf Done))
+    End Sub
+
+    Private Shared Sub Done()
+    End Sub
+
+    ' Waits until a modal box has closed and the code that opened it has run on: a call queued behind it returns.
+    Private Shared Sub Settle(box As Form)
+        Dim rest As Form = Nothing
+        For i = 1 To 400
+            Try
+                If Not Application.OpenForms.Cast(Of Form)().Contains(box) Then
+                    rest = Application.OpenForms.Cast(Of Form)().FirstOrDefault()
+                    Exit For
+                End If
+            Catch ex As InvalidOperationException
+            End Try
+            Thread.Sleep(50)
+        Next
+        If rest IsNot Nothing Then rest.Invoke(New MethodInvoker(AddressOf Done))
     End Sub
 
     ' Answers the message box with this caption (any when Nothing) by its button at the index; returns the message.
@@ -82,6 +100,7 @@ Public Class Driver
         Dim box = Wait(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso (caption Is Nothing OrElse f.Text = caption))
         Dim text = CStr(Member(box, "msgbox_text"))
         box.Invoke(Sub() CType(Member(box, "buttons"), Button())(button).PerformClick())
+        Settle(box)
         Return text
     End Function
 
@@ -97,6 +116,7 @@ Public Class Driver
                                   CType(Member(dialog, "openSaveButton"), Button).PerformClick()
                               End If
                           End Sub)
+        Settle(dialogForm)
     End Sub
 
     Public Sub Quit()
