@@ -10,6 +10,9 @@ Public Class MainWindowTests
             Assert.Equal("77", app.Drive.Value("Main", "AssetNum.Text"))
             Assert.Equal("Version: 1.0.0", app.Drive.Value("Main", "Label3.Text"))
             Assert.Equal("Copyright" & Chr(169) & " ALRIRO " & Date.Today.Year, app.Drive.Value("Main", "Label1.Text"))
+            ' The memory flush runs every 60 s from the start.
+            Assert.True(CBool(app.Drive.Value("Main", "Timer2.Enabled")))
+            Assert.Equal(60000.0, app.Drive.Value("Main", "Timer2.Interval"))
         End Using
     End Sub
 

@@ -44,28 +44,52 @@ Public Class TrayTests
         Assert.Equal("5" & vbTab & "10" & vbTab & "8" & vbTab & "8", File.ReadAllText(Path.Combine(Program.Folder, "PCNumbersMain.txt")))
     End Sub
 
-    <Fact>
-    Public Sub ShowStartsAlriroPcInfoAndEnds()
-        Dim xdotool = Sub(args As String) Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False}).WaitForExit()
+    Private Shared Function Xdotool(args As String) As Integer
+        Dim run = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False})
+        run.WaitForExit()
+        Return run.ExitCode
+    End Function
+
+    ' Runs the tray program as its own process beside a tray host and repeats these xdotool clicks until
+    ' it ends; then says whether ALRIRO PC Info's window shows within the seconds given.
+    Private Shared Function ClickTrayIcon(seconds As Integer, ParamArray clicks() As String) As Boolean
         Dim tray = New ProcessStartInfo("mono", "PCInfoTaskBar.exe") With {.WorkingDirectory = Program.Folder, .UseShellExecute = False}
         tray.EnvironmentVariables("MONO_PATH") = Program.Folder
         Dim trayHost = If(Process.GetProcessesByName("trayer").Any(), Nothing, Process.Start("trayer", "--edge bottom --align right --widthtype pixel --width 100 --height 32"))
         Dim run = Process.Start(tray)
         Try
-            ' Right-click the tray icon (right end of the tray host's panel), then click the menu's first item, Show.
             For i = 1 To 30
                 If run.WaitForExit(1000) Then Exit For
-                xdotool("search --name ^panel$ mousemove --window %1 87 16 click 3")
-                xdotool("search --name ""^Menu PopUp$"" mousemove --window %1 20 10 click 1")
+                Array.ForEach(clicks, Sub(c) Xdotool(c))
             Next
             Assert.True(run.HasExited)
-            Dim shown = Process.Start(New ProcessStartInfo("xdotool", "search --sync --name ""^ALRIRO PC Info$""") With {.UseShellExecute = False})
-            Assert.True(shown.WaitForExit(30000))
-            Assert.Equal(0, shown.ExitCode)
+            For i = 1 To seconds
+                If Xdotool("search --name ""^ALRIRO PC Info$""") = 0 Then Return True
+                Threading.Thread.Sleep(1000)
+            Next
+            Return False
         Finally
             Process.Start("bash", "-c ""pkill -f 'PC Info.exe$'; while pgrep -f 'PC Info.exe$'; do sleep 0.2; done""").WaitForExit()
             If Not run.HasExited Then run.Kill()
             If trayHost IsNot Nothing Then trayHost.Kill()
         End Try
+    End Function
+
+    ' The tray icon sits at the right end of the tray host's panel; its menu holds Show, Audit and Exit.
+    Const RightClickIcon = "search --name ^panel$ mousemove --window %1 87 16 click 3"
+
+    <Fact>
+    Public Sub ShowStartsAlriroPcInfoAndEnds()
+        Assert.True(ClickTrayIcon(30, RightClickIcon, "search --name ""^Menu PopUp$"" mousemove --window %1 20 10 click 1"))
+    End Sub
+
+    <Fact>
+    Public Sub DoubleClickStartsAlriroPcInfoAndEnds()
+        Assert.True(ClickTrayIcon(30, "search --name ^panel$ mousemove --window %1 87 16 click --repeat 2 1"))
+    End Sub
+
+    <Fact>
+    Public Sub ExitEnds()
+        Assert.False(ClickTrayIcon(3, RightClickIcon, "search --name ""^Menu PopUp$"" mousemove --window %1 20 52 click 1"))
     End Sub
 End Class
