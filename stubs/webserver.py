@@ -31,8 +31,7 @@ class Handler(http.server.BaseHTTPRequestHandler):
         body = self.rfile.read(int(self.headers.get("Content-Length", 0)))
         folder = os.path.join(STATE, "audit")
         os.makedirs(folder, exist_ok=True)
-        name = "%s-%d.txt" % (time.strftime("%Y%m%d-%H%M%S"), time.time_ns() % 1000000)
-        with open(os.path.join(folder, name), "wb") as f:
+        with open(os.path.join(folder, "%d.txt" % time.time_ns()), "wb") as f:
             f.write(body)
         self.send_response(200)
         self.send_header("Content-Length", "0")

@@ -71,7 +71,7 @@ Public Class Driver
                  End Sub)
     End Sub
 
-    ' Waits until the form's thread has finished what it was doing (and answered boxes are gone).
+    ' Waits until the form's thread has finished what it was doing.
     Public Sub Idle(form As String)
         Find(form).Invoke(New MethodInvoker(AddressOf Done))
     End Sub

@@ -8,7 +8,7 @@ Public Module StandIns
     Public Function Received(folder As String) As String()
         Dim dir = Path.Combine(State, folder)
         If Not Directory.Exists(dir) Then Return {}
-        Return Directory.GetFiles(dir).OrderBy(Function(f) f).Select(AddressOf File.ReadAllText).ToArray()
+        Return Directory.GetFiles(dir).OrderBy(AddressOf File.GetLastWriteTimeUtc).Select(AddressOf File.ReadAllText).ToArray()
     End Function
 
     Public Function Started() As String()
