@@ -18,9 +18,11 @@ if [ ! -f "$ALRIRO_STATE/smtp-cert.pem" ]; then
     openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj /CN=smtp.helpdesk.example \
         -addext subjectAltName=DNS:smtp.helpdesk.example \
         -keyout "$ALRIRO_STATE/smtp-key.pem" -out "$ALRIRO_STATE/smtp-cert.pem" 2>/dev/null
-    # Mono may trust an older certificate of this name, from an earlier state folder: that one goes.
-    for f in ~/.config/.mono/certs/Trust/*.cer; do
-        openssl x509 -inform der -in "$f" -noout -subject 2>/dev/null | grep -q smtp.helpdesk.example && rm "$f"
+    # Mono may trust an older certificate of this name, from an earlier state folder: that one goes,
+    # from both of its stores (cert-sync would otherwise drop the new one that takes its file name).
+    for f in ~/.config/.mono/certs/Trust/* ~/.config/.mono/new-certs/Trust/*; do
+        { openssl x509 -inform der -in "$f" -noout -subject || openssl x509 -in "$f" -noout -subject; } 2>/dev/null |
+            grep -q smtp.helpdesk.example && rm "$f"
     done
     cert-sync --user "$ALRIRO_STATE/smtp-cert.pem" >/dev/null
 fi
