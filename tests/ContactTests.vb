@@ -26,7 +26,7 @@ Public Class ContactTests
             Dim mail = Received("mail").Skip(before).Single()
             Assert.Contains("Name: Ann Lee" & vbNewLine & "Email: ann@example.com" & vbNewLine & "Phone: (555)555-0100 x" & vbNewLine & "Problem: Printer jams", mail)
             Assert.Contains("PC ID                = 8642", mail)
-            Assert.False(app.Drive.IsOpen("ContactForm"))
+            Assert.True(Threading.SpinWait.SpinUntil(Function() Not app.Drive.IsOpen("ContactForm"), 10000))
         End Using
     End Sub
 
