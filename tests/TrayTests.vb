@@ -18,7 +18,10 @@ Public Class TrayTests
             Assert.StartsWith("FHNdata=PC%20ID%20%20%20%20%20%20%20%20%20%20%20%20%20%20%20%20=%207531*0D*0A%20Company%20ID%20%20%20%20%20%20%20%20%20%20%20=%2062*0D*0A", report)
             Assert.Contains("Assets%20ID%20%20%20%20%20%20%20%20%20%20%20%20=%2084*0D*0A", report)
             Assert.Contains("Processor%20Type%20%20%20%20%20%20%20=%20Intel(R)%20Core(TM)%20i5-8500", report)
-            Assert.Contains("Google%20Chrome||%20", report.Replace("7-Zip%2019.00%20(x64)||%20", ""))
+            ' The installed programs are joined by "|| " (spaces escaped), whatever order the registry lists them in.
+            Dim apps = report.Split({"Installed%20Software%20%20%20=%20", "*0D*0A%20NT%20Services"}, StringSplitOptions.None)(1)
+            Assert.Equal({"7-Zip%2019.00%20(x64)", "Google%20Chrome", "Microsoft%20Office%20Home%20And%20Business%202019"},
+                         apps.Split({"||%20"}, StringSplitOptions.RemoveEmptyEntries).OrderBy(Function(a) a))
         End Using
     End Sub
 
