@@ -9,10 +9,6 @@ mkdir -p "$ALRIRO_STATE/downloads"
 mkdir -p "$ALRIRO_STATE/open/http:" && ln -sfn "$STUBS/bin/xdg-open" "$ALRIRO_STATE/open/http:/www.alriro.example"
 export MONO_REGISTRY_PATH=$ALRIRO_STATE/registry MONO_IOMAP=all PATH=$STUBS/bin:$ALRIRO_STATE/open:$PATH
 
-# The code takes the host's second address: give the outward interface one when it has a single one.
-dev=$(ip -4 route show default | awk '{print $5; exit}')
-[ -n "$dev" ] && ! ip -4 addr show dev "$dev" | grep -q 169.254.10.10 && ip addr add 169.254.10.10/32 dev "$dev"
-
 grep -q smtp.helpdesk.example /etc/hosts || echo "127.0.0.1 smtp.helpdesk.example" >> /etc/hosts
 if [ ! -f "$ALRIRO_STATE/smtp-cert.pem" ]; then
     openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj /CN=smtp.helpdesk.example \

@@ -3,7 +3,8 @@
 
 The programs reach it as their HTTP proxy (http_proxy=http://127.0.0.1:PORT), so the request line
 carries the full address. GET serves www.alriro.example/downloads/NAME from STATE/downloads/NAME;
-POST keeps each received report in STATE/audit/ (one file a post) and answers 200.
+POST keeps each received report in STATE/audit/ (one file a post) and answers 200, or 500 when it
+cannot keep it.
 Usage: webserver.py PORT STATE
 """
 import http.server, os, sys, time
@@ -30,9 +31,13 @@ class Handler(http.server.BaseHTTPRequestHandler):
     def do_POST(self):
         body = self.rfile.read(int(self.headers.get("Content-Length", 0)))
         folder = os.path.join(STATE, "audit")
-        os.makedirs(folder, exist_ok=True)
-        with open(os.path.join(folder, "%d.txt" % time.time_ns()), "wb") as f:
-            f.write(body)
+        try:
+            os.makedirs(folder, exist_ok=True)
+            with open(os.path.join(folder, "%d.txt" % time.time_ns()), "wb") as f:
+                f.write(body)
+        except OSError:
+            self.send_error(500)
+            return
         self.send_response(200)
         self.send_header("Content-Length", "0")
         self.end_headers()

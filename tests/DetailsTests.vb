@@ -22,11 +22,11 @@ Public Class DetailsTests
             Assert.StartsWith("Total RAM            = ", text(2))
             Dim fixedDrives = DriveInfo.GetDrives().Count(Function(d) d.IsReady AndAlso d.DriveType = DriveType.Fixed)
             Assert.Contains("Fixed drives         = " & fixedDrives & vbNewLine, text(3))
-            Assert.Contains("Local IP Address     = 169.254.10.10" & vbNewLine, text(4))
+            Assert.Contains("Local IP Address     = " & LocalIP() & vbNewLine, text(4))
             Assert.Contains("System Manufacturer  = Dell Inc." & vbNewLine & "Bios Vendor          = Dell Inc. BIOS" & vbNewLine &
                             "Mobo Manufacturer    = Dell Inc. Board" & vbNewLine & "Mobo Name            = 0WR7PY", text(5))
             ' One line a DisplayName, "&" written "And"; the Uninstall subkey without a DisplayName gives no line.
-            Assert.Equal({"7-Zip 19.00 (x64)", "Google Chrome", "Microsoft Office Home And Business 2019"},
+            Assert.Equal({"7-Zip 19.00 (x64)", "Google Chrome", "Microsoft Office Home And Business 2019", "Notepad++ (64-bit x64)"},
                          text(6).Split({vbNewLine}, StringSplitOptions.RemoveEmptyEntries).OrderBy(Function(s) s))
             Assert.Equal(Directory.GetFiles("/etc/init.d").Select(AddressOf Path.GetFileName).OrderBy(Function(s) s), text(7).Split({vbNewLine}, StringSplitOptions.None))
         End Using

@@ -67,15 +67,18 @@ Public Class MainWindowTests
             app.Drive.Raise("Main", "SvrSend", "OnClick")
             Assert.StartsWith("Success!", app.Drive.Answer("Updater"))
             Assert.Equal("Completed", app.Drive.Value("Main", "Label4.Text"))
-            Dim report = Received("audit").Skip(before).Single()
-            Assert.StartsWith("FHNdata=PC%20ID%20%20%20%20%20%20%20%20%20%20%20%20%20%20%20%20=%204321*0D*0A%20Company%20ID", report)
-            Assert.Contains("Processor%20Type%20%20%20%20%20%20%20=%20Intel(R)%20Core(TM)%20i5-8500", report)
-            Assert.Contains("Microsoft%20Office%20Home%20And%20Business%202019", report)
+            ' The report as the audit server reads it, its form encoding undone: a "+" in a name stays.
+            Dim report = Net.WebUtility.UrlDecode(Received("audit").Skip(before).Single())
+            Assert.StartsWith("FHNdata=PC ID                = 4321*0D*0A Company ID", report)
+            Assert.Contains("Local IP Address     = " & LocalIP() & "*0D*0A", report)
+            Assert.Contains("Processor Type       = Intel(R) Core(TM) i5-8500", report)
+            Assert.Contains("Microsoft Office Home And Business 2019", report)
+            Assert.Contains("Notepad++ (64-bit x64)", report)
         End Using
     End Sub
 
     <Fact>
-    Public Sub SendToServerRefusesWithoutPostingAndReportsAFailedPost()
+    Public Sub SendToServerRefusesWithoutPostingAndReportsARejectedOrFailedPost()
         SaveNumbers(" 22 33 44")
         Using app As New Program("ALRIRO PC Info.exe")
             Dim before = Received("audit").Length
@@ -90,6 +93,13 @@ Public Class MainWindowTests
             Assert.Equal("Please save the configuration and try again", app.Drive.Answer("Updater"))
             Assert.Equal(before, Received("audit").Length)
             EditAndSave(app, "4321")
+            RejectReports(True)
+            Try
+                app.Drive.Raise("Main", "SvrSend", "OnClick")
+                Assert.StartsWith("Uh Oh! Something went wrong", app.Drive.Answer("Updater"))
+            Finally
+                RejectReports(False)
+            End Try
             StopServer("web")
             Try
                 app.Drive.Raise("Main", "SvrSend", "OnClick")

@@ -25,6 +25,24 @@ Public Module StandIns
         Process.Start("bash", "-c "". '" & Stubs & "/setup.sh'""").WaitForExit()
     End Sub
 
+    ' The audit stand-in answers 500 while it cannot keep a report: here a file takes its folder's place.
+    Public Sub RejectReports(reject As Boolean)
+        Dim folder = Path.Combine(State, "audit")
+        If reject Then
+            Directory.CreateDirectory(folder)
+            Directory.Move(folder, folder & ".kept")
+            File.WriteAllText(folder, "")
+        Else
+            File.Delete(folder)
+            Directory.Move(folder & ".kept", folder)
+        End If
+    End Sub
+
+    ' The host's address that the programs give as its local IP: its first IPv4 one.
+    Public Function LocalIP() As String
+        Return Net.Dns.GetHostEntry(Net.Dns.GetHostName()).AddressList.First(Function(a) a.AddressFamily = Net.Sockets.AddressFamily.InterNetwork).ToString()
+    End Function
+
     Public Sub SaveNumbers(numbers As String)
         File.WriteAllText(Path.Combine(Program.Folder, "PCNumbersMain.txt"), numbers.Replace(" ", vbTab))
     End Sub

@@ -14,24 +14,32 @@ Public Class TrayTests
         Using app As New Program("PCInfoTaskBar.exe")
             Dim before = Received("audit").Length
             Assert.StartsWith("Success!", Audit(app))
-            Dim report = Received("audit").Skip(before).Single()
-            Assert.StartsWith("FHNdata=PC%20ID%20%20%20%20%20%20%20%20%20%20%20%20%20%20%20%20=%207531*0D*0A%20Company%20ID%20%20%20%20%20%20%20%20%20%20%20=%2062*0D*0A", report)
-            Assert.Contains("Assets%20ID%20%20%20%20%20%20%20%20%20%20%20%20=%2084*0D*0A", report)
-            Assert.Contains("Processor%20Type%20%20%20%20%20%20%20=%20Intel(R)%20Core(TM)%20i5-8500", report)
-            ' The installed programs are joined by "|| " (spaces escaped), whatever order the registry lists them in.
-            Dim apps = report.Split({"Installed%20Software%20%20%20=%20", "*0D*0A%20NT%20Services"}, StringSplitOptions.None)(1)
-            Assert.Equal({"7-Zip%2019.00%20(x64)", "Google%20Chrome", "Microsoft%20Office%20Home%20And%20Business%202019"},
-                         apps.Split({"||%20"}, StringSplitOptions.RemoveEmptyEntries).OrderBy(Function(a) a))
+            Dim report = Net.WebUtility.UrlDecode(Received("audit").Skip(before).Single())
+            Assert.StartsWith("FHNdata=PC ID                = 7531*0D*0A Company ID           = 62*0D*0A", report)
+            Assert.Contains("Assets ID            = 84*0D*0A", report)
+            Assert.Contains("Local IP Address     = " & LocalIP() & "*0D*0A", report)
+            Assert.Contains("Processor Type       = Intel(R) Core(TM) i5-8500", report)
+            ' The installed programs are joined by "|| ", whatever order the registry lists them in; a "+" in a name stays.
+            Dim apps = report.Split({"Installed Software   = ", "*0D*0A NT Services"}, StringSplitOptions.None)(1)
+            Assert.Equal({"7-Zip 19.00 (x64)", "Google Chrome", "Microsoft Office Home And Business 2019", "Notepad++ (64-bit x64)"},
+                         apps.Split({"|| "}, StringSplitOptions.RemoveEmptyEntries).OrderBy(Function(a) a))
         End Using
     End Sub
 
     <Fact>
-    Public Sub AuditRefusesPcNumber0000()
+    Public Sub AuditRefusesPcNumber0000AndReportsARejectedPost()
         SaveNumbers("0000 62 73 84")
         Using app As New Program("PCInfoTaskBar.exe")
             Dim before = Received("audit").Length
             Assert.Equal("Please add your ALRIRO PC number", Audit(app))
             Assert.Equal(before, Received("audit").Length)
+            SaveNumbers("7531 62 73 84")
+            RejectReports(True)
+            Try
+                Assert.StartsWith("Uh Oh! Something went wrong", Audit(app))
+            Finally
+                RejectReports(False)
+            End Try
         End Using
     End Sub
 

@@ -12,6 +12,9 @@ Public Class UpdateTests
         For Each f In Directory.GetFiles(Path.Combine(Stubs, "../out"))
             File.Copy(f, Path.Combine(folder, Path.GetFileName(f)))
         Next
+        ' An earlier update left its .old files behind.
+        File.WriteAllText(Path.Combine(folder, "ALRIRO PC Info.exe.old"), "earlier")
+        File.WriteAllText(Path.Combine(folder, "PCInfoTaskBar.exe.old"), "earlier")
         File.WriteAllText(Path.Combine(Downloads, "PCInfoVersion.html"), "1.0.0.1")
         File.WriteAllText(Path.Combine(Downloads, "PCInfoUpdate.exe"), "served ALRIRO PC Info")
         File.WriteAllText(Path.Combine(Downloads, "PCInfoTBUpdate.exe"), "served PCInfoTaskBar")
@@ -23,8 +26,8 @@ Public Class UpdateTests
                 Process.Start(New ProcessStartInfo("xdotool", "search --name ^Update$ key --window %@ Return") With {.UseShellExecute = False}).WaitForExit()
             Next
             Assert.True(run.HasExited)
-            Assert.True(File.Exists(Path.Combine(folder, "ALRIRO PC Info.exe.old")))
-            Assert.True(File.Exists(Path.Combine(folder, "PCInfoTaskBar.exe.old")))
+            Assert.Equal(File.ReadAllBytes(Path.Combine(Program.Folder, "ALRIRO PC Info.exe")), File.ReadAllBytes(Path.Combine(folder, "ALRIRO PC Info.exe.old")))
+            Assert.Equal(File.ReadAllBytes(Path.Combine(Program.Folder, "PCInfoTaskBar.exe")), File.ReadAllBytes(Path.Combine(folder, "PCInfoTaskBar.exe.old")))
             Assert.Equal("served ALRIRO PC Info", File.ReadAllText(Path.Combine(folder, "ALRIRO PC Info.exe")))
             Assert.Equal("served PCInfoTaskBar", File.ReadAllText(Path.Combine(folder, "PCInfoTaskBar.exe")))
         Finally
@@ -41,5 +44,24 @@ Public Class UpdateTests
         End Using
         Assert.Empty(Directory.GetFiles(Program.Folder, "*.old"))
         Assert.True(File.Exists(Path.Combine(Program.Folder, "PCInfoTaskBar.exe")))
+    End Sub
+
+    <Fact>
+    Public Sub AShortVersionOrAnUnreachableServerStartsTheWindow()
+        SaveNumbers("1234 55 66 77")
+        File.WriteAllText(Path.Combine(Downloads, "PCInfoVersion.html"), "1.0")
+        Try
+            Using app As New Program("ALRIRO PC Info.exe")
+                Assert.Equal("1234", app.Drive.Value("Main", "PCnumText.Text"))
+            End Using
+            StopServer("web")
+            Using app As New Program("ALRIRO PC Info.exe")
+                Assert.Equal("1234", app.Drive.Value("Main", "PCnumText.Text"))
+            End Using
+        Finally
+            File.WriteAllText(Path.Combine(Downloads, "PCInfoVersion.html"), "1.0.0.0")
+            StartServers()
+        End Try
+        Assert.Empty(Directory.GetFiles(Program.Folder, "*.old"))
     End Sub
 End Class

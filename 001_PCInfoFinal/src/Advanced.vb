@@ -95,14 +95,24 @@ Public Class Advanced
     Dim appPath As String = My.Application.Info.DirectoryPath
     <System.Security.Permissions.PrincipalPermissionAttribute(System.Security.Permissions.SecurityAction.Demand, Role:="Administrators")>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim rk As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
-        rk.SetValue("PC Info", appPath & "\PCInfoTaskBar.exe")
+        Try
+            Dim rk As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            rk.SetValue("PC Info", appPath & "\PCInfoTaskBar.exe")
+            rk.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Startup")
+        End Try
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        ' Writing under HKLM needs administrator rights. False makes DeleteValue do nothing when
-        ' "PC Info" is absent.
-        Dim rk As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
-        rk.DeleteValue("PC Info", False)
+        ' Writing under HKLM needs administrator rights: without them the failure is shown. False
+        ' makes DeleteValue do nothing when "PC Info" is absent.
+        Try
+            Dim rk As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            rk.DeleteValue("PC Info", False)
+            rk.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Startup")
+        End Try
     End Sub
 End Class

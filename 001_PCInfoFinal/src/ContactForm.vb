@@ -60,6 +60,8 @@ Public Class ContactForm
             eMail.IsBodyHtml = False
             eMail.Body = text
             SmtpMail.Send(eMail)
+            eMail.Dispose()
+            SmtpMail.Dispose()
             MsgBox("Mail Sent")
             ' The form closes only after Send returns; any failure lands in the Catch, which shows
             ' the exception and leaves the form open with the user's input intact.

@@ -143,7 +143,7 @@ Public Class Main
         'Set local host machine name
         Dim hostname As String = System.Net.Dns.GetHostName
         'IPv4 address grab
-        Dim serverAddress As IPAddress = System.Net.Dns.GetHostEntry(hostname).AddressList(1)
+        Dim serverAddress As IPAddress = Array.Find(System.Net.Dns.GetHostEntry(hostname).AddressList, Function(a) a.AddressFamily = Net.Sockets.AddressFamily.InterNetwork)
         'Get all network interfaces on host machine
         Dim adapters As System.Net.NetworkInformation.NetworkInterface() = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
 
@@ -216,7 +216,8 @@ Public Class Main
         'Searches the Local Machine registery under Software under the MS entery for whatever version of windows is being worked for the specific uninstall entries.
         Const SubKey As String = "Software\Microsoft\Windows\CurrentVersion\Uninstall"
         'Opens each uninstall subkey from the local machine registry
-        For Each uninstKeyName As String In Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SubKey).GetSubKeyNames()
+        Dim uninstKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SubKey)
+        For Each uninstKeyName As String In uninstKey.GetSubKeyNames()
             regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SubKey & "\" & uninstKeyName)
 
 
@@ -225,8 +226,10 @@ Public Class Main
                 SubKeyName = CStr(regKey.GetValue("DisplayName"))
                 If appCounter >= 1 Then InstalledApp = InstalledApp & vbNewLine & SubKeyName Else InstalledApp = InstalledApp & SubKeyName
             End If
+            regKey.Close()
             appCounter = appCounter + 1
         Next
+        uninstKey.Close()
         InstalledApp = Replace(InstalledApp, "&", "And")
         'returns the list of installed software
         Return InstalledApp
@@ -305,6 +308,8 @@ Public Class Main
                 Dim WPage As System.IO.Stream = WebReq.GetRequestStream()
                 WPage.Write(FormData, 0, FormData.Length)
                 WPage.Close()
+                'An error status from the server throws here and counts as a failed transmission
+                WebReq.GetResponse().Close()
 
             Catch
 
@@ -333,7 +338,7 @@ Public Class Main
     Public Function GetDataString() As String
         Label4.Text = "Attempting to connect"
 
-        Dim FinalString As String = "FHNdata=PC ID                = " & PCnumText.Text & vbNewLine &
+        Dim FinalString As String = "PC ID                = " & PCnumText.Text & vbNewLine &
             " Company ID           = " & CompanyNum.Text & vbNewLine &
             " Locale               = " & LocaleNum.Text & vbNewLine &
             " Assets ID            = " & AssetNum.Text & vbNewLine &
@@ -346,8 +351,8 @@ Public Class Main
             " Installed Software   = " & Replace(InstalledApp(), vbNewLine, "|| ") & vbNewLine &
             " NT Services          = " & Replace(NTServ(), vbNewLine, "|| ")
 
-        FinalString = Replace(FinalString, " ", "%20")
         FinalString = Replace(FinalString, vbNewLine, "*0D*0A")
+        FinalString = "FHNdata=" & WebUtility.UrlEncode(FinalString)
         Return FinalString
 
     End Function
@@ -401,7 +406,7 @@ Public Class Main
         My.Settings.Save()
 
         Dim writer As New System.IO.StreamWriter("PCNumbers.txt")
-        Dim writerMain As New System.IO.StreamWriter("PCNumbersMain.txt")
+        Dim writerMain As New System.IO.StreamWriter(appPath & "\PCNumbersMain.txt")
         writer.Write(My.Settings.PCNum & vbTab & My.Settings.CompanyNum & vbTab &
             My.Settings.LocaleNum & vbTab & My.Settings.AssetNum)
         writer.Close()
@@ -438,11 +443,11 @@ Public Class Main
         'Checks the Load directory for the Main PCNumbers
 
         If File.Exists(applicationFile & "\PCNumbersMain.txt") = False Then
-            Dim TempFileStream2 As New FileStream("PCNumbersMain.txt", FileMode.OpenOrCreate, FileAccess.Write)
+            Dim TempFileStream2 As New FileStream(applicationFile & "\PCNumbersMain.txt", FileMode.OpenOrCreate, FileAccess.Write)
             TempFileStream2.Close()
 
             'Writes data from the MY.settings to the streamer
-            Dim writerMain As New StreamWriter("PCNumbersMain.txt")
+            Dim writerMain As New StreamWriter(applicationFile & "\PCNumbersMain.txt")
             writerMain.Write(My.Settings.PCNum & vbTab & My.Settings.CompanyNum & vbTab &
             My.Settings.LocaleNum & vbTab & My.Settings.AssetNum)
             writerMain.Close()
@@ -457,11 +462,14 @@ Public Class Main
             Dim readerstring As String = reader.ReadLine()
 
             'Splits files at the TAB between system variables so we can get each variable into the text boxes as separate entities.
-            My.Settings.PCNum = readerstring.Split(vbTab)(0)
-            My.Settings.CompanyNum = readerstring.Split(vbTab)(1)
-            My.Settings.LocaleNum = readerstring.Split(vbTab)(2)
-            My.Settings.AssetNum = readerstring.Split(vbTab)(3)
-            My.Settings.Save()
+            'An empty file, or a line of fewer than four, leaves the settings as they are.
+            If readerstring IsNot Nothing AndAlso readerstring.Split(vbTab).Length >= 4 Then
+                My.Settings.PCNum = readerstring.Split(vbTab)(0)
+                My.Settings.CompanyNum = readerstring.Split(vbTab)(1)
+                My.Settings.LocaleNum = readerstring.Split(vbTab)(2)
+                My.Settings.AssetNum = readerstring.Split(vbTab)(3)
+                My.Settings.Save()
+            End If
 
             'Closing the Stream keeps errors from arising when the software tries to edit one of the open files.
             reader.Close()
@@ -521,8 +529,13 @@ Public Class Main
         Dim request As System.Net.HttpWebRequest =
                System.Net.HttpWebRequest.Create(VersionURI.ToString)
 
-        Dim response As System.Net.HttpWebResponse =
-            request.GetResponse
+        Dim response As System.Net.HttpWebResponse
+        Try
+            response = request.GetResponse
+        Catch ex As WebException
+            'Without the update server the program starts as it is
+            Return False
+        End Try
         Dim sr As System.IO.Stream = response.GetResponseStream
 
         Dim readbuffer As Byte() = New Byte(100000) {}
@@ -550,13 +563,15 @@ Public Class Main
 
         'Reads the stream from the request
         Dim readStream As StreamReader = New StreamReader("version.txt")
-        Dim NewVersion As Integer = readStream.ReadToEnd.Replace(".", "").Substring(0, 4)
+        Dim NewVersion As New Version(readStream.ReadToEnd.Trim())
         readStream.Close()
         'Starts updates if the version reads older.
-        If NewVersion > CInt(Application.ProductVersion.Replace(".", "")) Then
+        If NewVersion > New Version(Application.ProductVersion) Then
             MsgBox("An Update is required to use PC Info and will begin shortly, the application must be restarted once update is complete.", 48, "Update")
             Thread.Sleep(3000)
-            'updates files
+            'updates files, in place of the .old files of an earlier update
+            File.Delete(appPath + "\PCInfoTaskBar.exe.old")
+            File.Delete(appPath + "\ALRIRO PC Info.exe.old")
             My.Computer.FileSystem.RenameFile(appPath.ToString + "\PCInfoTaskBar.exe",
                                               "PCInfoTaskBar.exe.old")
 

@@ -63,12 +63,14 @@ Public Class PCInfoTB
 
     End Sub
     Private Sub PCInfoIcon_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles PCInfoIcon.MouseDoubleClick
-        ' End stops this process at once without closing events, so the tray icon disappears once
-        ' the viewer starts.
+        ' End stops this process at once without closing events, so the tray icon is disposed
+        ' first: it disappears once the viewer starts.
         Process.Start(appPath + "\ALRIRO PC Info.exe")
+        PCInfoIcon.Dispose()
         End
     End Sub
     Private Sub MenuItemExit_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MenuItemExit.Click
+        PCInfoIcon.Dispose()
         End
 
     End Sub
@@ -78,6 +80,7 @@ Public Class PCInfoTB
     End Sub
     Private Sub MenuItemShow_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MenuItemShow.Click
         Process.Start(appPath + "\ALRIRO PC Info.exe")
+        PCInfoIcon.Dispose()
         End
     End Sub
 
@@ -223,9 +226,8 @@ Public Class PCInfoTB
 
     Public Function NetworkStuff() As String
         Dim networkText As String
-        ' This needs the host entry to have at least two addresses. Index 1 is the second entry,
-        ' whatever family the resolver returns there.
-        Dim LocalIP As String = (Dns.GetHostEntry(Dns.GetHostName()).AddressList(1).ToString)
+        ' The first IPv4 address of the host entry, wherever the resolver lists it.
+        Dim LocalIP As String = (Array.Find(Dns.GetHostEntry(Dns.GetHostName()).AddressList, Function(a) a.AddressFamily = Sockets.AddressFamily.InterNetwork).ToString)
         Dim Nics As NetworkInterface() = NetworkInterface.GetAllNetworkInterfaces()
         Dim IPs As System.Net.NetworkInformation.IPAddressCollection
         Dim gateAddresses As System.Net.NetworkInformation.GatewayIPAddressInformationCollection = Nothing
@@ -303,7 +305,8 @@ Public Class PCInfoTB
         Dim str As String
 
         ' Throws if the Uninstall key cannot be opened.
-        For Each str In Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Uninstall", False).GetSubKeyNames
+        Dim uninstKey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Uninstall", False)
+        For Each str In uninstKey.GetSubKeyNames
 
             regkey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Uninstall\" & str, False)
             Dim regavalue As String() = regkey.GetValueNames
@@ -322,9 +325,10 @@ Public Class PCInfoTB
             ' The counter advances for every subkey, including those without DisplayName.
             ' Separators therefore follow subkey position, not the number of names listed.
             counter = counter + 1
+            regkey.Close()
         Next
-        ' In a form-encoded body a raw & would start a new field, so display names use "And"
-        ' instead.
+        uninstKey.Close()
+        ' Display names use "And" in place of "&".
         Appstring = Replace(Appstring, "&", "And")
         Return Appstring
     End Function
@@ -355,16 +359,18 @@ Public Class PCInfoTB
             writer.Close()
         End If
         ' The file is read back and overwrites the settings, so edits to the file take priority.
-        ' Its first line needs at least four tab-separated fields, or the Split indexing throws.
+        ' An empty file, or a first line of fewer than four tab-separated fields, leaves the settings as they are.
         If File.Exists(appPath + "\PCNumbersMain.txt") Then
             Dim reader = New StreamReader(appPath + "\PCNumbersMain.txt")
             Dim strFromInputFile As String
             strFromInputFile = reader.ReadLine()
-            My.Settings.PCnum = strFromInputFile.Split(vbTab)(0)
-            My.Settings.CompanyNum = strFromInputFile.Split(vbTab)(1)
-            My.Settings.LocalNum = strFromInputFile.Split(vbTab)(2)
-            My.Settings.AssetNum = strFromInputFile.Split(vbTab)(3)
-            My.Settings.Save()
+            If strFromInputFile IsNot Nothing AndAlso strFromInputFile.Split(vbTab).Length >= 4 Then
+                My.Settings.PCnum = strFromInputFile.Split(vbTab)(0)
+                My.Settings.CompanyNum = strFromInputFile.Split(vbTab)(1)
+                My.Settings.LocalNum = strFromInputFile.Split(vbTab)(2)
+                My.Settings.AssetNum = strFromInputFile.Split(vbTab)(3)
+                My.Settings.Save()
+            End If
             reader.Close()
         End If
         Dim WebRequestSuccess As Boolean = False
@@ -385,9 +391,11 @@ Public Class PCInfoTB
                 dataStream = request.GetRequestStream()
                 dataStream.Write(postByteArray, 0, postByteArray.Length)
                 dataStream.Close()
+                request.GetResponse().Close()
             Catch
-                ' True here means opening or writing the request stream threw. Finally shows the
-                ' failure message when it is set and the success message otherwise.
+                ' True here means opening or writing the request stream threw, or the server answered
+                ' with an error status. Finally shows the failure message when it is set and the
+                ' success message otherwise.
                 WebRequestSuccess = True
             Finally
                 If Not WebRequestSuccess Then
@@ -401,18 +409,18 @@ Public Class PCInfoTB
     End Function
     Public Function GetDataString() As String
         ' The whole report goes in one form field, FHNdata. Software and service entries are
-        ' joined with "|| " instead of line breaks, and that separator later becomes "||%20".
-        Dim DataString = "FHNdata=PC ID                = " & My.Settings.PCnum & vbCrLf &
+        ' joined with "|| " instead of line breaks.
+        Dim DataString = "PC ID                = " & My.Settings.PCnum & vbCrLf &
                " Company ID           = " & My.Settings.CompanyNum & vbCrLf &
                " Locale               = " & My.Settings.LocalNum & vbCrLf &
                " Assets ID            = " & My.Settings.AssetNum & vbCrLf & Replace(WinInfo, vbCrLf, "*0D*0A") & Replace(NetworkStuff, vbCrLf, "*0D*0A") & Replace(CpuInfo, vbCrLf, "*0D*0A") & Replace(RamInfo, vbCrLf, "*0D*0A") & Replace(DriveStuff, vbCrLf, "*0D*0A") & Replace(OtherStuff, vbCrLf, "*0D*0A") & vbCrLf &
                " Installed Software   = " & Replace(InstalledApp, vbCrLf, "|| ") & vbCrLf &
                " NT Services          = " & Replace(NTServ(), vbCrLf, "|| ")
-        ' Spaces must be escaped before the line-break pass. Every line break left over, including
-        ' the ones between the header lines, then becomes the *0D*0A marker, so the body has no
-        ' raw line breaks. For example, "PC ID = 12" & vbCrLf becomes "PC%20ID%20=%2012*0D*0A".
-        DataString = Replace(DataString, " ", "%20")
+        ' Every line break left over, including the ones between the header lines, becomes the
+        ' *0D*0A marker before the field is form-encoded, so the body has no raw line breaks. For
+        ' example, "PC ID = 12" & vbCrLf becomes "PC+ID+%3D+12*0D*0A".
         DataString = Replace(DataString, vbCrLf, "*0D*0A")
+        DataString = "FHNdata=" & WebUtility.UrlEncode(DataString)
 
 
         Return DataString
