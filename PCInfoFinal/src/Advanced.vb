@@ -5,7 +5,6 @@ Public Class Advanced
     ''' nothing.
     ''' </summary>
     Private Sub ALRIROSave_Click(sender As Object, e As EventArgs) Handles ALRIROSave.Click
-        Dim main As New Main
         Dim DataSave As New SaveFileDialog With {
             .FileName = "Audit",
             .Filter = "txt files (*.txt)|*.txt|All files (*.*)|*.*",
@@ -33,7 +32,6 @@ Public Class Advanced
     ''' exiting so it persists.
     ''' </summary>
     Private Sub ResetButton_Click(sender As Object, e As EventArgs) Handles ResetButton.Click
-        Dim main As New Main
         Dim msg As MsgBoxResult = MsgBox("This will erase the ALRIRO Support setting files, this cannot be undone. The application will have to reset to save changes. Are you sure you want to continue?", vbQuestion + vbCritical + vbYesNo, "Reset PC Info")
         If msg = vbYes Then
             My.Settings.PCNum = "0000"

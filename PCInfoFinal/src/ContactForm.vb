@@ -8,7 +8,6 @@ Public Class ContactForm
 
     Private Sub SendEmail_Click(sender As Object, e As EventArgs) Handles SendEmail.Click
         Dim MainForm As Main = New Main()
-        Dim InfoForm As ContactForm = New ContactForm()
         ' Reset all labels first so fields corrected since the last click lose their red marking.
         nameLabel.ForeColor = Color.White
         emailLabel.ForeColor = Color.White

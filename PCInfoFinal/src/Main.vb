@@ -15,20 +15,9 @@ Public Class Main
     Public Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal process As IntPtr, ByVal minimumWorkingSetSize As Integer, ByVal maximumWorkingSetSize As Integer) As Integer
 
     Private blank As String = 0
-    Private PCnumSave As String
-    Private version As String
 
     Public Shared Downuri As String
     Public Shared Downtburi As String
-
-    Public Shared ReadOnly Property SystemDirectory As String
-    Public Shared ReadOnly Property OSFullName As OperatingSystem
-    Public Shared ReadOnly Property OSVersion As OperatingSystem
-    Public Shared ReadOnly Property Temp As String
-    Public Shared ReadOnly Property GetHostName As String
-    Public ReadOnly Property DriveType As IO.DriveType
-    Public ReadOnly Property GatewayAddresses As System.Net.NetworkInformation.GatewayIPAddressInformationCollection
-    Public Shared ReadOnly Property ProcessorCount As String
 
     Private appPath As String = My.Application.Info.DirectoryPath 'Creates an Application 'Info string to store the directory path of the application
     Private Timer2 As New System.Timers.Timer(60000)
@@ -110,7 +99,6 @@ Public Class Main
                 'Set variables to apropriate GigaBytes
                 Dim FreeCGigs As String = LSet(d.TotalFreeSpace / (1024 ^ 3), 7)
                 Dim TotalCGigs As String = LSet(d.TotalSize / (1024 ^ 3), 7)
-                Dim UsedCGigs As String = LSet(d.TotalSize - d.TotalFreeSpace, 2)
 
                 'Check for fixed drives with drive letter C:\ 
                 If d.DriveType = DriveType.Fixed AndAlso d.Name = "C:\" Then
@@ -518,7 +506,6 @@ Public Class Main
     End Sub
 
     Public Function AutoUpdater() As Boolean
-        Dim updClient As System.Net.WebClient = New System.Net.WebClient()
         Dim destfile As String = "version.txt"
 
         'URL's for Server Information
@@ -527,7 +514,7 @@ Public Class Main
         Downtburi = "http://www.alriro.example/downloads/PCInfoTBUpdate.exe"
         'Creates the updater request
         Dim request As System.Net.HttpWebRequest =
-               System.Net.HttpWebRequest.Create(VersionURI.ToString)
+               System.Net.HttpWebRequest.Create(VersionURI)
 
         Dim response As System.Net.HttpWebResponse
         Try
@@ -556,13 +543,13 @@ Public Class Main
             buffremaining = buffremaining - read
         End While
 
-        Dim fs As IO.FileStream = New IO.FileStream("version.txt", IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+        Dim fs As IO.FileStream = New IO.FileStream(destfile, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
         fs.Write(readbuffer, 0, bytesread)
         sr.Close()
         fs.Close()
 
         'Reads the stream from the request
-        Dim readStream As StreamReader = New StreamReader("version.txt")
+        Dim readStream As StreamReader = New StreamReader(destfile)
         Dim NewVersion As New Version(readStream.ReadToEnd.Trim())
         readStream.Close()
         'Starts updates if the version reads older.
@@ -572,25 +559,19 @@ Public Class Main
             'updates files, in place of the .old files of an earlier update
             File.Delete(appPath + "\PCInfoTaskBar.exe.old")
             File.Delete(appPath + "\ALRIRO PC Info.exe.old")
-            My.Computer.FileSystem.RenameFile(appPath.ToString + "\PCInfoTaskBar.exe",
+            My.Computer.FileSystem.RenameFile(appPath + "\PCInfoTaskBar.exe",
                                               "PCInfoTaskBar.exe.old")
 
-            My.Computer.FileSystem.RenameFile(appPath.ToString + "\ALRIRO PC Info.exe",
+            My.Computer.FileSystem.RenameFile(appPath + "\ALRIRO PC Info.exe",
                                   "ALRIRO PC Info.exe.old")
 
 
-            My.Computer.Network.DownloadFile(Downtburi, appPath.ToString() +
+            My.Computer.Network.DownloadFile(Downtburi, appPath +
                  "\PCInfoTaskBar.exe")
-            My.Computer.Network.DownloadFile(Downuri, appPath.ToString() +
+            My.Computer.Network.DownloadFile(Downuri, appPath +
                  "\ALRIRO PC Info.exe", "", "", True, 500, True)
-            'Result for upgrade
-            Dim resultupdater As String
-            resultupdater = MsgBox("The Update completed successfully! Please restart the application.", 64, "Update")
-            If resultupdater = 1 Then
-                End
-            Else
-                End
-            End If
+            MsgBox("The Update completed successfully! Please restart the application.", 64, "Update")
+            End
         Else
             AutoUpdater = False
         End If

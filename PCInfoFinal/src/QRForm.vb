@@ -1,7 +1,6 @@
 Imports QRCoder
 Public Class QRForm
     Private Sub QrCode_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim main As New Main
         Dim qrGenerate As QRCodeData
         Dim qrCode As QRCode
         ' Level Q tolerates about 25% damage; after a reset the link ends in "0000".

@@ -84,22 +84,6 @@ Public Class PCInfoTB
         End
     End Sub
 
-    Shared ReadOnly Property SystemDirectory As String
-
-    Shared ReadOnly Property OSFullName As System.OperatingSystem
-
-    Shared ReadOnly Property OSVersion As System.OperatingSystem
-
-    Shared ReadOnly Property Temp As String
-
-    Shared ReadOnly Property GetHostName As String
-
-    ReadOnly Property DriveType As System.IO.DriveType
-
-    ReadOnly Property GatewayAddresses As System.Net.NetworkInformation.GatewayIPAddressInformationCollection
-
-    Shared ReadOnly Property ProcessorCount As String
-
     ''' <summary>
     ''' This runs every 60 seconds from a System.Timers timer, so it executes on a thread-pool
     ''' thread, not the UI thread. Any failure is swallowed.
@@ -186,7 +170,6 @@ Public Class PCInfoTB
                 ' Seven characters are kept here, e.g. 465.7613 GB is shown as "465.761".
                 Dim Free_Space = LSet(drive.TotalFreeSpace / 1073741824, 7)
                 Dim Total_Size = LSet(drive.TotalSize / 1073741824, 7)
-                Dim Used_Space = LSet(drive.TotalSize - drive.TotalFreeSpace, 2)
 
                 ' Free and total space are reported only for the fixed C:\ drive. Other drives are
                 ' only counted.
@@ -227,7 +210,7 @@ Public Class PCInfoTB
     Public Function NetworkStuff() As String
         Dim networkText As String
         ' The first IPv4 address of the host entry, wherever the resolver lists it.
-        Dim LocalIP As String = (Array.Find(Dns.GetHostEntry(Dns.GetHostName()).AddressList, Function(a) a.AddressFamily = Sockets.AddressFamily.InterNetwork).ToString)
+        Dim LocalIP As String = Array.Find(Dns.GetHostEntry(Dns.GetHostName()).AddressList, Function(a) a.AddressFamily = Sockets.AddressFamily.InterNetwork).ToString
         Dim Nics As NetworkInterface() = NetworkInterface.GetAllNetworkInterfaces()
         Dim IPs As System.Net.NetworkInformation.IPAddressCollection
         Dim gateAddresses As System.Net.NetworkInformation.GatewayIPAddressInformationCollection = Nothing
@@ -273,7 +256,7 @@ Public Class PCInfoTB
                         ' counter1 counts only printed addresses, so commas go only between
                         ' entries.
                         If counter1 >= 1 Then
-                            networkText = networkText & ", " & (dnsAddress.ToString)
+                            networkText = networkText & ", " & dnsAddress.ToString
                         Else
                             networkText = networkText & dnsAddress.ToString
                         End If
