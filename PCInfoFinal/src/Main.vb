@@ -49,17 +49,17 @@ Public Class Main
     Public Function RamInfo() As String
         Dim meminfo As String
 
-        Dim FirstMem As String = LSet(My.Computer.Info.TotalPhysicalMemory / (1024 ^ 3), 5)
+        Dim TotalMem As String = LSet(My.Computer.Info.TotalPhysicalMemory / (1024 ^ 3), 5)
         Dim FreeMem As String = LSet(My.Computer.Info.AvailablePhysicalMemory / (1024 ^ 3), 5)
-        Dim FirstVirtMem As String = LSet(My.Computer.Info.AvailableVirtualMemory / (1024 ^ 3), 5)
+        Dim FreeVirtMem As String = LSet(My.Computer.Info.AvailableVirtualMemory / (1024 ^ 3), 5)
         Dim Virtmem As String = LSet(My.Computer.Info.TotalVirtualMemory / (1024 ^ 3), 5)
-        Dim UsedMem As String = LSet(FirstMem - FreeMem, 5)
+        Dim UsedMem As String = LSet(TotalMem - FreeMem, 5)
 
-        meminfo = "Total RAM            = " & FirstMem & " GB" & vbNewLine &
+        meminfo = "Total RAM            = " & TotalMem & " GB" & vbNewLine &
             "Free RAM             = " & FreeMem & " GB" & vbNewLine &
             "RAM used             = " & UsedMem & " GB" & vbNewLine &
             "Virtual Memory       = " & Virtmem & " GB" & vbNewLine &
-            "Free Virtual Memory  = " & FirstVirtMem & " GB" & vbNewLine
+            "Free Virtual Memory  = " & FreeVirtMem & " GB" & vbNewLine
 
         Return meminfo
     End Function
@@ -131,7 +131,7 @@ Public Class Main
         'Set local host machine name
         Dim hostname As String = System.Net.Dns.GetHostName
         'IPv4 address grab
-        Dim serverAddress As IPAddress = Array.Find(System.Net.Dns.GetHostEntry(hostname).AddressList, Function(a) a.AddressFamily = Net.Sockets.AddressFamily.InterNetwork)
+        Dim localAddress As IPAddress = Array.Find(System.Net.Dns.GetHostEntry(hostname).AddressList, Function(a) a.AddressFamily = Net.Sockets.AddressFamily.InterNetwork)
         'Get all network interfaces on host machine
         Dim adapters As System.Net.NetworkInformation.NetworkInterface() = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
 
@@ -139,7 +139,7 @@ Public Class Main
         'Build first lines of string
         Dim netinfo As String = "Computername         = " & System.Environment.MachineName & vbNewLine &
             "User name            = " & System.Environment.UserName & vbNewLine &
-            "Local IP Address     = " & serverAddress.ToString() + vbNewLine &
+            "Local IP Address     = " & localAddress.ToString() + vbNewLine &
             "Gateway              = "
 
         'Loop through network interfaces and take information
@@ -155,17 +155,17 @@ Public Class Main
             Next
         Next
         'Set new collection
-        Dim dnsServers As System.Net.NetworkInformation.NetworkInterface() = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
-        Dim GateWayAddresses2 As System.Net.NetworkInformation.IPAddressCollection
+        Dim dnsAdapters As System.Net.NetworkInformation.NetworkInterface() = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
+        Dim dnsAddresses As System.Net.NetworkInformation.IPAddressCollection
         'Add Text lines to network information string
         netinfo = netinfo & "DNS Servers          = "
         Dim i As Integer = 0
         'Loop through DNS servers in network adapter
-        For Each Adapters2 As System.Net.NetworkInformation.NetworkInterface In dnsServers
+        For Each dnsAdapter As System.Net.NetworkInformation.NetworkInterface In dnsAdapters
             'Check to make sure adapter is up
-            If Adapters2.OperationalStatus = System.Net.NetworkInformation.OperationalStatus.Up Then
-                GateWayAddresses2 = Adapters2.GetIPProperties.DnsAddresses
-                For Each aAddress As System.Net.IPAddress In GateWayAddresses2
+            If dnsAdapter.OperationalStatus = System.Net.NetworkInformation.OperationalStatus.Up Then
+                dnsAddresses = dnsAdapter.GetIPProperties.DnsAddresses
+                For Each aAddress As System.Net.IPAddress In dnsAddresses
                     'Weed out bad information
                     If Not aAddress.ToString().Contains("fec") Then
                         'Add DNS server address to Network information string
@@ -482,7 +482,7 @@ Public Class Main
 
     End Sub
 
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles LogoBox.Click
+    Private Sub LogoBox_Click(sender As Object, e As EventArgs) Handles LogoBox.Click
         'Opens the company website so the logo is click accessable
         Process.Start("http://www.alriro.example")
     End Sub

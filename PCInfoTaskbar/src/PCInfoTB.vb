@@ -141,13 +141,13 @@ Public Class PCInfoTB
         Dim cpu_info As String
         ' Only processor 0 is read. A missing value comes back as Nothing and prints as empty
         ' text.
-        Dim PROCESSOR_IDENTIFIER As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Hardware\Description\System\CentralProcessor\0", "ProcessorNameString", Nothing)
+        Dim processorName As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Hardware\Description\System\CentralProcessor\0", "ProcessorNameString", Nothing)
         Dim speed As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\HARDWARE\DESCRIPTION\SYSTEM\CentralProcessor\0", "~MHz", Nothing)
         Dim description As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\HARDWARE\DESCRIPTION\System\CentralProcessor\0", "Identifier", Nothing)
-        Dim CData As String = Environment.ProcessorCount
-        cpu_info = "Number of Processors = " & CData & vbCrLf &
+        Dim processorCount As String = Environment.ProcessorCount
+        cpu_info = "Number of Processors = " & processorCount & vbCrLf &
       "Active Processor     = " & blank & vbCrLf &
-      "Processor Type       = " & PROCESSOR_IDENTIFIER & vbCrLf &
+      "Processor Type       = " & processorName & vbCrLf &
                     "Processor Description= " & description & vbCrLf &
       "Processor Speed      = " & speed & "MHz" & vbCrLf
         Return cpu_info
@@ -285,16 +285,16 @@ Public Class PCInfoTB
         Dim regkey As Microsoft.Win32.RegistryKey
         Dim displayname As String
         Dim counter As Integer = 0
-        Dim str As String
+        Dim subKeyName As String
 
         ' Throws if the Uninstall key cannot be opened.
         Dim uninstKey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Uninstall", False)
-        For Each str In uninstKey.GetSubKeyNames
+        For Each subKeyName In uninstKey.GetSubKeyNames
 
-            regkey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Uninstall\" & str, False)
-            Dim regavalue As String() = regkey.GetValueNames
+            regkey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Uninstall\" & subKeyName, False)
+            Dim valueNames As String() = regkey.GetValueNames
 
-            If regavalue.Contains("DisplayName") Then
+            If valueNames.Contains("DisplayName") Then
 
                 displayname = CType(regkey.GetValue("DisplayName"), String)
 
@@ -356,7 +356,7 @@ Public Class PCInfoTB
             End If
             reader.Close()
         End If
-        Dim WebRequestSuccess As Boolean = False
+        Dim WebRequestFailed As Boolean = False
         ' "0000" counts as an unset PC number, and nothing is posted until it is changed.
         If My.Settings.PCnum = "0000" Then
             MsgBox("Please add your ALRIRO PC number", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Updater")
@@ -379,11 +379,11 @@ Public Class PCInfoTB
                 ' True here means opening or writing the request stream threw, or the server answered
                 ' with an error status. Finally shows the failure message when it is set and the
                 ' success message otherwise.
-                WebRequestSuccess = True
+                WebRequestFailed = True
             Finally
-                If Not WebRequestSuccess Then
+                If Not WebRequestFailed Then
                     MsgBox("Success! The configuration was uploaded to the server with no errors!", MsgBoxStyle.Information, "Updater")
-                ElseIf WebRequestSuccess = True Then
+                ElseIf WebRequestFailed = True Then
                     MsgBox("Uh Oh! Something went wrong " & vbCrLf & "If the issue continues, please reach out to a Qualebex Technician", MsgBoxStyle.Critical, "Updater")
                 End If
             End Try
