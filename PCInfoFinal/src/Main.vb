@@ -268,11 +268,11 @@ Public Class Main
 
         'Rule checking for configuration
         If PCnumText.Enabled = True Then
-            MsgBox("Please save the configuration and try again", 48, "Updater")
+            MsgBox("Please save the configuration and try again", MsgBoxStyle.Exclamation, "Updater")
         ElseIf (My.Settings.EditConfig) < 1 Then
-            MsgBox("Please update the ALRIRO machine configuration", 48, "Updater")
+            MsgBox("Please update the ALRIRO machine configuration", MsgBoxStyle.Exclamation, "Updater")
         ElseIf PCnumText.Text = "" Then
-            MsgBox("Please add your ALRIRO PC number", 48, "Updater")
+            MsgBox("Please add your ALRIRO PC number", MsgBoxStyle.Exclamation, "Updater")
         Else
 
             'Perform Wait
@@ -380,10 +380,10 @@ Public Class Main
         AssetNum.Text = Replace(AssetNum.Text, " ", "")
 
         If PCnumText.Enabled = False Then
-            MsgBox("Configuration already saved!", 64, "Updater")
+            MsgBox("Configuration already saved!", MsgBoxStyle.Information, "Updater")
             Exit Sub
         ElseIf PCnumText.Text = "0000" Then
-            MsgBox("Please enter a valid PC number", 48, "Updater")
+            MsgBox("Please enter a valid PC number", MsgBoxStyle.Exclamation, "Updater")
             Exit Sub
         End If
         My.Settings.PCNum = PCnumText.Text
@@ -404,7 +404,7 @@ Public Class Main
 
         writerMain.Close()
 
-        MsgBox("Configuration has been updated successfully", 64, "Updater")
+        MsgBox("Configuration has been updated successfully", MsgBoxStyle.Information, "Updater")
         PCnumText.Enabled = False
         CompanyNum.Enabled = False
         LocaleNum.Enabled = False
@@ -554,7 +554,7 @@ Public Class Main
         readStream.Close()
         'Starts updates if the version reads older.
         If NewVersion > New Version(Application.ProductVersion) Then
-            MsgBox("An Update is required to use PC Info and will begin shortly, the application must be restarted once update is complete.", 48, "Update")
+            MsgBox("An Update is required to use PC Info and will begin shortly, the application must be restarted once update is complete.", MsgBoxStyle.Exclamation, "Update")
             Thread.Sleep(3000)
             'updates files, in place of the .old files of an earlier update
             File.Delete(appPath + "\PCInfoTaskBar.exe.old")
@@ -570,7 +570,7 @@ Public Class Main
                  "\PCInfoTaskBar.exe")
             My.Computer.Network.DownloadFile(Downuri, appPath +
                  "\ALRIRO PC Info.exe", "", "", True, 500, True)
-            MsgBox("The Update completed successfully! Please restart the application.", 64, "Update")
+            MsgBox("The Update completed successfully! Please restart the application.", MsgBoxStyle.Information, "Update")
             End
         Else
             AutoUpdater = False
